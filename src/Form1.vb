@@ -209,7 +209,7 @@ Public Class Form1
             Console.WriteLine("   {0}", s)
         Next s
 
-        Console.Write("Stop Bits({0}):", defaultPortHandshake.ToString)
+        Console.Write("Handshake({0}):", defaultPortHandshake.ToString)
 
         Dim StrHandshake As String = Console.ReadLine
 
@@ -496,12 +496,12 @@ Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
     End Sub
 
 
-    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
     End Sub
 
