@@ -22,13 +22,13 @@ Public Class StartTest
                 program.StandardInput.Write(New String(ControlChars.Lf, 6))
                 program.StandardInput.Flush()
                 Dim seen As New StringBuilder()
-                Do Until seen.ToString().EndsWith("Stop Bits(None):")
+                Do Until seen.ToString().EndsWith("Handshake(None):")
                     Dim c = program.StandardOutput.Read()
                     If c < 0 Then Exit Do
                     seen.Append(ChrW(c))
                 Loop
                 Dim prompts = {"COM port(COM1): ", "Baud Rate(115200): ", "Parity(None):",
-                               "Data Bits(8): ", "Stop Bits(One):", "Stop Bits(None):"}
+                               "Data Bits(8): ", "Stop Bits(One):", "Handshake(None):"}
                 Dim at = 0
                 For Each prompt In prompts
                     at = seen.ToString().IndexOf(prompt, at)
