@@ -204,8 +204,8 @@ Public Class SerialTest
             Environment.SetEnvironmentVariable("PATH", oldPath)
         End Try
         Dim lines = File.ReadAllLines(opened)
-        Assert.EndsWith("MAILTO:relay.support@officelabs.example", lines(0))
-        Assert.EndsWith("www.relaylabs.example", lines(1))
+        Assert.Contains(lines, Function(line) line.EndsWith("/MAILTO:relay.support@officelabs.example"))
+        Assert.Contains(lines, Function(line) line.EndsWith("/http://www.relaylabs.example"))
     End Sub
 
     <Fact>
