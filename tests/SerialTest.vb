@@ -32,6 +32,8 @@ Public Class SerialTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Closed as a user closes it, so that its reader thread stops before the next test.
+        If form IsNot Nothing AndAlso Not form.IsDisposed Then form.Close()
         If form IsNot Nothing Then form.Dispose()
         board.Close()
         socat.Kill()
