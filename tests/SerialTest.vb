@@ -16,25 +16,28 @@ Public Class SerialTest
 
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly programEnd As String = Path.Combine(folder, "programma")
+    Private ReadOnly boardEnd As String = Path.Combine(folder, "scheda")
     Private ReadOnly socat As Process
     Private ReadOnly board As SerialPort
     Private form As Form1
 
     Public Sub New()
         Directory.CreateDirectory(folder)
-        socat = Process.Start("socat", String.Format("pty,raw,echo=0,link={0} pty,raw,echo=0,link={1}/scheda", programEnd, folder))
+        socat = Process.Start("socat", String.Format("pty,raw,echo=0,link={0} pty,raw,echo=0,link={1}", programEnd, boardEnd))
         Dim deadline = Now.AddSeconds(10)
-        Do Until File.Exists(programEnd) AndAlso File.Exists(folder & "/scheda") OrElse Now > deadline
+        Do Until File.Exists(programEnd) AndAlso File.Exists(boardEnd) OrElse Now > deadline
             Thread.Sleep(20)
         Loop
-        board = New SerialPort(folder & "/scheda") With {.ReadTimeout = 3000}
+        board = New SerialPort(boardEnd) With {.ReadTimeout = 3000}
         board.Open()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' Closed as a user closes it, so that its reader thread stops before the next test.
-        If form IsNot Nothing AndAlso Not form.IsDisposed Then form.Close()
-        If form IsNot Nothing Then form.Dispose()
+        If form IsNot Nothing Then
+            If Not form.IsDisposed Then form.Close()
+            form.Dispose()
+        End If
         board.Close()
         socat.Kill()
         Directory.Delete(folder, True)
@@ -68,6 +71,12 @@ Public Class SerialTest
         Next
         Return text
     End Function
+
+    ''' <summary>Checks that the program wrote nothing more to the board.</summary>
+    Private Sub NothingMoreReceived()
+        board.ReadTimeout = 300
+        Assert.Throws(Of TimeoutException)(Function() board.ReadByte())
+    End Sub
 
     ''' <summary>Lets the form's timer run until condition holds, for at most 5 seconds.</summary>
     Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
@@ -103,18 +112,19 @@ Public Class SerialTest
 
     <Fact>
     Public Sub StartOpensTypedPortAndStopFreesIt()
+        Dim commandButtons = {"Btn_invia", "BtnStop", "Btn_ON_rele1", "Btn_OFF_rele4", "Btn_Leggi_puls1", "Btn_Leggi_puls2"}
         StartOnTypedPort()
         Assert.True(ProgramPort().IsOpen)
         Assert.Equal(programEnd, ProgramPort().PortName)
         Assert.False(Find(Of Button)("BtnStart").Enabled)
-        For Each name In {"Btn_invia", "BtnStop", "Btn_ON_rele1", "Btn_OFF_rele4", "Btn_Leggi_puls1", "Btn_Leggi_puls2"}
+        For Each name In commandButtons
             Assert.True(Find(Of Button)(name).Enabled, name)
         Next
 
         Click("BtnStop")
         Assert.False(ProgramPort().IsOpen)
         Assert.True(Find(Of Button)("BtnStart").Enabled)
-        For Each name In {"Btn_invia", "BtnStop", "Btn_ON_rele1", "Btn_OFF_rele4", "Btn_Leggi_puls1", "Btn_Leggi_puls2"}
+        For Each name In commandButtons
             Assert.False(Find(Of Button)(name).Enabled, name)
         Next
     End Sub
@@ -166,8 +176,7 @@ Public Class SerialTest
         Find(Of TextBox)("TxtSend").Text = "6 a c"
         Click("Btn_invia")
         Assert.Equal("6 a c", Received(5))
-        board.ReadTimeout = 300
-        Assert.Throws(Of TimeoutException)(Function() board.ReadByte())
+        NothingMoreReceived()
     End Sub
 
     <Fact>
@@ -216,8 +225,7 @@ Public Class SerialTest
         Dim led1 = Find(Of CheckBox)("ChkLed1")
         Assert.Equal("Prima di inviare un comando occorre aprire la comunicazione seriale", MessageOf(Sub() led1.Checked = True))
         Assert.True(led1.Checked)
-        board.ReadTimeout = 300
-        Assert.Throws(Of TimeoutException)(Function() board.ReadByte())
+        NothingMoreReceived()
     End Sub
 
     <Fact>
