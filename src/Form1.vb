@@ -114,6 +114,10 @@ Public Class Form1
                 End If
 
             Catch ex As TimeoutException
+            Catch ex As Exception
+                ' The port failed or was closed under the reader: only the reader ends, and Stop
+                ' and Start open the port again with a new one.
+                Exit While
             End Try
         End While
     End Sub

@@ -190,6 +190,28 @@ Public Class SerialTest
     End Sub
 
     ''' <summary>
+    ''' The test host swallows a thread's unhandled exception that would end the program, so Read runs
+    ''' here on a thread of the test's own that records it.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadEndsQuietlyWhenThePortFailsUnderIt()
+        StartOnTypedPort()
+        Dim failure As Exception = Nothing
+        Dim reader As New Thread(
+            Sub()
+                Try
+                    Form1.Read()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End Sub)
+        reader.Start()
+        ProgramPort().Close()
+        Assert.True(reader.Join(3000))
+        Assert.Null(failure)
+    End Sub
+
+    ''' <summary>
     ''' Mono here looks the link's target up on PATH instead of handing it to a browser, so programs
     ''' named as the two targets, first on PATH, record that they were started.
     ''' </summary>
