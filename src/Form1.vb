@@ -41,6 +41,10 @@ Public Class Form1
             LinkLabel4.Links.Add(0, 28, "http://www.relaylabs.example")
 
             _serialPort = New SerialPort()
+            ' The 500 ms read timeout also bounds how long BtnStop and FormClosing wait in Join. It
+            ' is set before the prompts, so that it holds even when a setting below fails.
+            _serialPort.ReadTimeout = 500
+            _serialPort.WriteTimeout = 500
             ' SetPortName and the setters below prompt on the console. In VB a Nothing string
             ' equals "", so empty input or end of input keeps the default passed in.
             _serialPort.PortName = SetPortName("COM1")
@@ -77,9 +81,6 @@ Public Class Form1
             _serialPort.DataBits = SetPortDataBits(8)
             _serialPort.StopBits = SetPortStopBits(StopBits.One)
             _serialPort.Handshake = SetPortHandshake(Handshake.None)
-            ' The 500 ms read timeout also bounds how long BtnStop and FormClosing wait in Join.
-            _serialPort.ReadTimeout = 500
-            _serialPort.WriteTimeout = 500
              
 
 
