@@ -236,15 +236,16 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' Any value above zero marks an unread byte. It is reset to 0 at the end so each byte is
-        ' shown and decoded once.
-        If RisposteRS232 > 0 Then
+        ' Any value above zero marks an unread byte. It is taken and reset to 0 in one step, so each
+        ' byte is shown and decoded once, and one that Read stores meanwhile waits for the next tick.
+        Dim risposta As Int32 = Interlocked.Exchange(RisposteRS232, 0)
+        If risposta > 0 Then
             TxtRicevuto.Text = ""
 
             ' Shows the decimal value of the byte, for example 69 for "E", while TxtChar shows the
             ' character itself.
-            TxtRicevuto.Text = RisposteRS232
-            TxtChar.Text = Chr(RisposteRS232)  'cosa arriva
+            TxtRicevuto.Text = risposta
+            TxtChar.Text = Chr(risposta)  'cosa arriva
 
             ' The board answers with single letters. E/F set button 1 pressed/released, and G/H do
             ' the same for button 2. Other bytes are only displayed.
@@ -260,7 +261,6 @@ Public Class Form1
             If (TxtChar.Text = "H") Then
                 ChkPuls2.Checked = False
             End If
-            RisposteRS232 = 0
         End If
 
 
