@@ -56,9 +56,10 @@ Public Class Form1
 
                 list = ss
                 ' InStr is 1-based, and "> 1" requires the digit after the first character. For
-                ' example, "COM3" gives InStr = 4 and enables RadioButton3.
-                If InStr(list, "1") > 1 Then Me.RadioButton1.Enabled = True
-                If InStr(list, "2") > 1 Then Me.RadioButton2.Enabled = True
+                ' example, "COM3" gives InStr = 4 and enables RadioButton3. Ports 1 and 2 need a
+                ' non-digit before the digit, so that COM10, COM11 and COM12 do not enable them.
+                If list Like "*[!0-9]1" Then Me.RadioButton1.Enabled = True
+                If list Like "*[!0-9]2" Then Me.RadioButton2.Enabled = True
                 If InStr(list, "3") > 1 Then Me.RadioButton3.Enabled = True
                 If InStr(list, "4") > 1 Then Me.RadioButton4.Enabled = True
                 If InStr(list, "5") > 1 Then Me.RadioButton5.Enabled = True
