@@ -480,7 +480,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Btn_Leggi_puls_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Leggi_puls1.Click
+    Private Sub Btn_Leggi_puls1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Leggi_puls1.Click
         If _serialPort.IsOpen = True Then
             _serialPort.Write("4")
             TxtSend.Text = "4"
