@@ -49,30 +49,27 @@ Public Class Form1
             ' equals "", so empty input or end of input keeps the default passed in.
             _serialPort.PortName = SetPortName("COM1")
 
-            Dim list As String
+            Dim portName As String
+            For Each portName In System.IO.Ports.SerialPort.GetPortNames()
 
-            Dim ss As String
-            For Each ss In System.IO.Ports.SerialPort.GetPortNames()
-
-                list = ss
                 ' InStr is 1-based, and "> 1" requires the digit after the first character. For
                 ' example, "COM3" gives InStr = 4 and enables RadioButton3. Ports 1 and 2 need a
                 ' non-digit before the digit, so that COM10, COM11 and COM12 do not enable them.
-                If list Like "*[!0-9]1" Then Me.RadioButton1.Enabled = True
-                If list Like "*[!0-9]2" Then Me.RadioButton2.Enabled = True
-                If InStr(list, "3") > 1 Then Me.RadioButton3.Enabled = True
-                If InStr(list, "4") > 1 Then Me.RadioButton4.Enabled = True
-                If InStr(list, "5") > 1 Then Me.RadioButton5.Enabled = True
-                If InStr(list, "6") > 1 Then Me.RadioButton6.Enabled = True
-                If InStr(list, "7") > 1 Then Me.RadioButton7.Enabled = True
-                If InStr(list, "8") > 1 Then Me.RadioButton8.Enabled = True
-                If InStr(list, "9") > 1 Then Me.RadioButton9.Enabled = True
-                If InStr(list, "10") > 1 Then Me.RadioButton10.Enabled = True
-                If InStr(list, "11") > 1 Then Me.RadioButton11.Enabled = True
-                If InStr(list, "12") > 1 Then Me.RadioButton12.Enabled = True
+                If portName Like "*[!0-9]1" Then Me.RadioButton1.Enabled = True
+                If portName Like "*[!0-9]2" Then Me.RadioButton2.Enabled = True
+                If InStr(portName, "3") > 1 Then Me.RadioButton3.Enabled = True
+                If InStr(portName, "4") > 1 Then Me.RadioButton4.Enabled = True
+                If InStr(portName, "5") > 1 Then Me.RadioButton5.Enabled = True
+                If InStr(portName, "6") > 1 Then Me.RadioButton6.Enabled = True
+                If InStr(portName, "7") > 1 Then Me.RadioButton7.Enabled = True
+                If InStr(portName, "8") > 1 Then Me.RadioButton8.Enabled = True
+                If InStr(portName, "9") > 1 Then Me.RadioButton9.Enabled = True
+                If InStr(portName, "10") > 1 Then Me.RadioButton10.Enabled = True
+                If InStr(portName, "11") > 1 Then Me.RadioButton11.Enabled = True
+                If InStr(portName, "12") > 1 Then Me.RadioButton12.Enabled = True
 
 
-            Next ss
+            Next portName
 
 
             ' 115200 baud, 8 data bits, no parity, one stop bit, no handshake. These must match
